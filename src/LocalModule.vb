@@ -1,0 +1,250 @@
+Imports System.IO
+Imports System.Text
+Imports System.Reflection
+
+''' <summary>
+''' Shared state between openfiles and savefiles. ms, Nber, English and Info must all come from the
+''' same load, because saving rebuilds the header from them.
+''' </summary>
+Module LocalModule
+    Public Info As New ListBox
+    Public English() As String = Nothing
+    Public Russian() As String = Nothing
+    Public Nber As Integer = 0
+    Public JapNmer As Integer = 0
+    Public rusms As New ListBox
+    Public engms As New ListBox
+    Public File_Patch As String
+    Public ms() As String 'Загрузека исходный файл 
+    Public Sub openfiles()
+        Dim ofv As New OpenFileDialog
+        ofv.Filter = ("Machine Object File|*.mo|Portable Object File|*.po")
+        If (ofv.ShowDialog = Windows.Forms.DialogResult.OK) Then
+            localization.Text = "Редактор файлов локализации - [" & Path.GetFileName(ofv.FileName) & "]"
+            File_Patch = ofv.FileName
+            Info.Items.Clear()
+            localization.ListView1.Items.Clear()
+            rusms.Items.Clear()
+            engms.Items.Clear()
+            ' Even a .mo file is read as UTF-8 lines. The NUL-separated strings are split apart
+            ' below.
+            ms = File.ReadAllLines(ofv.FileName, System.Text.Encoding.UTF8)
+            If (Path.GetExtension(ofv.FileName) = ".mo") Then
+                Dim i As Integer
+                Dim rus_idx As Integer = -1
+                For i = 0 To ms.Length - 1 Step 1
+                    ' The marker line divides the file. The line above it holds the NUL-separated
+                    ' originals, the lines after it are header fields, and the last line holds the
+                    ' translations.
+                    If ms(i).Contains("Report-Msgid-Bugs-To:") = True Then
+                        'Находим строку с 
+                        'Report-Msgid-Bugs-To:/ 
+                        'Получаем номер строки на 1 выше
+                        'i = Report-Msgid-Bugs-To:, -1, чтобы была на строку выше.
+                        Nber = i - 1
+                        'Nber сохраняем номер	строки в глоальной переменной
+                        ' для ручного удаления заголовков левых.
+                        Exit For
+                    Else
+                        ' Nber stays at the last line until the marker is found. Later, Nber =
+                        ' ms.Length - 1 means no marker, so the file is read as untranslated.
+                        Nber = ms.Length - 1
+                    End If
+                Next
+                English = ms(Nber).Split(vbNullChar)
+                If Nber <> ms.Length - 1 Then
+                    Russian = ms(ms.Length - 1).Split(vbNullChar)
+                    ' This includes the marker line itself. The last line is excluded.
+                    For i = Nber + 1 To ms.Length - 2 Step 1
+                        Info.Items.Add(ms(i))
+                    Next
+                End If
+                For p = 0 To English.Length - 1 Step 1
+                    If English(p).Contains("/") = False Then
+                        JapNmer = p - 1
+                    End If
+                Next
+                For i = 0 To English.Length - 1
+                    ' rus_idx starts at -1 and counts segments of at most 2 characters. It is the
+                    ' offset from a translation to its original. Example: three short segments
+                    ' give rus_idx 2, so Russian(1) pairs with English(3).
+                    If English(i).Length() <= 2 Then
+                        rus_idx += 1
+                    End If
+                Next
+                If Nber <> ms.Length - 1 Then
+                    ' The first and last translation segments are skipped, because i + 1 runs from
+                    ' 1 to Length - 2.
+                    For i = 0 To Russian.Length - 3 Step 1
+                        ' An empty translation pairs with the original one place earlier than the
+                        ' usual offset.
+                        If Russian(i + 1) <> Nothing Then
+                            'Defalut
+                            Dim lvi As New ListViewItem(English(i + rus_idx + 1))
+                            lvi.SubItems.Add((Russian(i + 1)))
+                            localization.ListView1.Items.Add(lvi)
+                        Else
+                            'Добавление имён файлов отдельной строкой.
+                            ' Они находятся в строке i+1 
+                            Dim lvi As New ListViewItem(English(i + rus_idx))
+                            lvi.SubItems.Add(Russian(i + 1))
+                            localization.ListView1.Items.Add(lvi)
+                        End If
+                    Next
+                Else
+                    'Чтение для не переведённого файла
+                    For i = rus_idx - 1 To 545 Step 1
+                        'Добавляем по порядку в ListView
+                        Dim lvi As New ListViewItem((English(i)))
+                        lvi.SubItems.Add(English(i + 472))
+                        localization.ListView1.Items.Add(lvi)
+                    Next
+                End If
+            Else
+                Dim i As Integer
+                For i = 0 To ms.Length - 1 Step 1
+                    ' For a String, <> Nothing is also False for an empty string, so blank lines
+                    ' are skipped.
+                    If ms(i) <> Nothing Then
+                        Dim s() As String = ms(i).Split(Space(1))
+                        If s(0) = "msgid" Then
+                            If s(1) <> Nothing Then
+                                Dim value_eng As String = ms(i).Replace("msgid ", "")
+                                ' All double quotes are stripped. Saving wraps the text in quotes
+                                ' again.
+                                engms.Items.Add(value_eng.Replace("""", ""))
+                            End If
+                        ElseIf s(0) = "msgstr" Then
+                            If s(1) <> Nothing Then
+                                Dim value_rus As String = ms(i).Replace("msgstr ", "")
+                                rusms.Items.Add(value_rus.Replace("""", ""))
+                            End If
+                        Else
+                            ' Header strings and comments go to Info with the \n escapes and
+                            ' quotes removed. Saving adds \n back to each line.
+                            Info.Items.Add(ms(i).Replace(("\n"), "").Replace("""", ""))
+                        End If
+                    End If
+                Next
+                Dim ss As Integer
+                ' Pairs are matched by position, so engms and rusms must stay aligned. Index 0 is
+                ' the header entry with the empty msgid.
+                For ss = 1 To rusms.Items.Count - 1 Step 1
+                    Dim lvi As New ListViewItem(engms.Items.Item(ss).ToString)
+                    lvi.SubItems.Add(rusms.Items.Item(ss).ToString)
+                    localization.ListView1.Items.Add(lvi)
+                Next
+            End If
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' There are three paths. A .mo target is written as .po into a temp folder and compiled with
+    ''' msgfmt. A .mo source saved under another extension is written as text. A .po source is also
+    ''' written as text.
+    ''' </summary>
+    Public Sub savefiles(ByVal patch_files As String)
+        'Сохраняем файл
+        Dim temp As String
+        If Path.GetExtension(patch_files) = ".mo" Then
+            ' Compiling requires the opened file to still exist on disk.
+            If File.Exists(File_Patch) = True Then
+                If File.Exists(patch_files) = True Then File.Delete(patch_files)
+                temp = CrateFolderTemp()
+                Dim value_source As String = Nothing
+                ' A header block is written only when the loaded .mo had the marker line.
+                If (Nber <> ms.Length - 1) Then
+                    value_source = ("msgid """"") & vbCrLf & ("msgstr """"") & vbCrLf
+                    Try
+                        value_source += """" & English(English.Length - 1) & "\n""" & vbCrLf
+                    Catch ex As Exception
+                    End Try
+                    Dim i As Integer
+                    For i = 0 To Info.Items.Count - 1 Step 1
+                        value_source &= ControlChars.Quote & Info.Items.Item(i) & "\n" & ControlChars.Quote & vbCrLf
+                    Next
+                    value_source += vbCrLf
+                End If
+                For i = 0 To localization.ListView1.Items.Count - 1 Step 1
+                    value_source += ("msgid """ & localization.ListView1.Items.Item(i).SubItems(0).Text & """" & vbCrLf & _
+                   "msgstr """ & localization.ListView1.Items.Item(i).SubItems(1).Text & """" & vbCrLf & vbCrLf)
+                Next
+                ' The .po name must match the base name used in the msgfmt arguments, because the
+                ' arguments give it relative to WorkingDirectory.
+                File.WriteAllText((temp & "\" & Path.GetFileNameWithoutExtension(patch_files) & ".po"), value_source)
+                Dim p As New Process
+                ' With the default shell execute, WorkingDirectory is where msgfmt.exe is looked
+                ' up, so it must be the folder from CrateFolderTemp.
+                p.StartInfo.FileName = "msgfmt.exe"
+                p.StartInfo.WorkingDirectory = temp
+                p.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
+                ' Both paths are quoted so that names with spaces survive.
+                p.StartInfo.Arguments = """" & Path.GetFileNameWithoutExtension(patch_files) & ".po""" & " -o """ & patch_files & """"
+                If (p.Start = True) Then
+                    MsgBox(("Файл лоализациий был успешно отредактирован!"), MsgBoxStyle.Information, ("Готово"))
+                    Directory.Delete(temp, True)
+                End If
+            Else
+                MsgBox("Исходный файл не доступен для редактирования.", MsgBoxStyle.Information, "Ошибка открытие")
+            End If
+        ElseIf Path.GetExtension(File_Patch) = ".mo" Then
+            If (File_Patch) <> Nothing Then
+                Dim value_file As String = Nothing
+                If Nber <> ms.Length - 1 Then
+                    value_file = ("msgid """"") & vbCrLf & ("msgstr """"") & vbCrLf
+                    value_file += """" & English(English.Length - 1) & "\n""" & vbCrLf
+                    Dim i As Integer
+                    For i = 0 To Info.Items.Count - 1 Step 1
+                        value_file &= ControlChars.Quote & Info.Items.Item(i) & "\n" & ControlChars.Quote & vbCrLf
+                    Next
+                    value_file += vbCrLf
+                End If
+                Dim ii As Integer
+                For ii = 0 To localization.ListView1.Items.Count - 1 Step 1
+                    value_file += ("msgid """ & localization.ListView1.Items.Item(ii).SubItems(0).Text & """" & vbCrLf & _
+                    "msgstr """ & localization.ListView1.Items.Item(ii).SubItems(1).Text & """" & vbCrLf & vbCrLf)
+                Next
+                File.WriteAllText((patch_files), value_file)
+            Else
+                MsgBox("Исходный файл не доступен для сохранён.", MsgBoxStyle.Information, "Ошибка открытие")
+            End If
+        Else
+            If (File_Patch) <> Nothing Then
+                Dim value_file As String = Nothing
+                ' The header block is skipped only when Info holds exactly one line.
+                If Info.Items.Count - 1 <> 0 Then
+                    value_file = ("msgid """"") & vbCrLf & ("msgstr """"") & vbCrLf
+                    Dim i As Integer
+                    For i = 0 To Info.Items.Count - 1 Step 1
+                        value_file &= ControlChars.Quote & Info.Items.Item(i) & "\n" & ControlChars.Quote & vbCrLf
+                    Next
+                    value_file += vbCrLf
+                End If
+                Dim ii As Integer
+                For ii = 0 To localization.ListView1.Items.Count - 1 Step 1
+                    value_file += ("msgid """ & localization.ListView1.Items.Item(ii).SubItems(0).Text & """" & vbCrLf & _
+                    "msgstr """ & localization.ListView1.Items.Item(ii).SubItems(1).Text & """" & vbCrLf & vbCrLf)
+                Next
+                File.WriteAllText((patch_files), value_file)
+                MsgBox("Файл лоализациий был успешно сохранён!", MsgBoxStyle.Information, "Готово")
+            Else
+                MsgBox("Исходный файл не доступен для редактирования.", MsgBoxStyle.Information, "Ошибка открытие")
+            End If
+        End If
+    End Sub
+    ''' <summary>
+    ''' Makes a fresh random folder under the temp path and unpacks msgfmt.exe with its DLLs beside
+    ''' it. The path is returned without a trailing separator, so callers append "\".
+    ''' </summary>
+    Public Function CrateFolderTemp() As String
+        Dim tmp As String = IO.Path.GetTempPath & _
+    System.IO.Path.GetRandomFileName()
+        Directory.CreateDirectory(tmp)
+        My.Computer.FileSystem.WriteAllBytes((tmp & "\" + "libgettextlib.dll"), My.Resources.libgettextlib, False)
+        My.Computer.FileSystem.WriteAllBytes((tmp & "\" + "libgettextsrc.dll"), My.Resources.libgettextsrc, False)
+        My.Computer.FileSystem.WriteAllBytes((tmp & "\" + "libiconv2.dll"), My.Resources.libiconv2, False)
+        My.Computer.FileSystem.WriteAllBytes((tmp & "\" + "libintl3.dll"), My.Resources.libintl3, False)
+        My.Computer.FileSystem.WriteAllBytes((tmp & "\" + "msgfmt.exe"), My.Resources.msgfmt, False)
+        Return tmp
+    End Function
+End Module
