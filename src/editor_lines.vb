@@ -1,0 +1,3 @@
+Public Class editor_lines
+
+End Class

@@ -1,0 +1,140 @@
+''' <summary>
+''' The jobs of the program, run on one running program in the order of the names: nothing is
+''' open at the second step, and the last step closes the program.
+''' </summary>
+<TestCaseOrderer("gettextedtr.Tests.ByName", "gettextedtr.Tests")>
+Public Class Jobs
+    Private Shared ReadOnly Pairs As String() = {"Open file = Открыть файл", "Save changes = Сохранить изменения", "Quit program = Выйти из программы"}
+
+    Public Sub New()
+        Gui.Start()
+    End Sub
+
+    Private Shared Function Editor() As Form
+        Return Dialog("Редактирование")
+    End Function
+
+    Private Shared Function Field(form As Form, name As String) As String
+        Return Ask(Function() form.Controls(name).Text)
+    End Function
+
+    Private Shared Sub DoubleClickRow(index As Integer)
+        Later(Sub()
+                  Dim row = List().Items(index)
+                  row.Selected = True
+                  Dim at = row.Bounds.Location
+                  Raise(List(), "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, at.X + 2, at.Y + 2, 0))
+              End Sub)
+    End Sub
+
+    ''' <summary>Edits through the editor dialog and waits for the new text in the list.</summary>
+    Private Shared Sub EditRow(index As Integer, translation As String)
+        DoubleClickRow(index)
+        Dim d = Editor()
+        Run(Sub() d.Controls("TextBox2").Text = translation)
+        Press(d, "OK")
+        WaitFor(Function() If(List().Items(index).SubItems(1).Text = translation, d, Nothing))
+    End Sub
+
+    Private Shared Function Find(text As String, kind As Integer) As Form
+        Menu("Правка", "Найти...")
+        Dim d = Dialog("Найти")
+        Run(Sub()
+                d.Controls("TextBox1").Text = text
+                DirectCast(d.Controls("ComboBox1"), ComboBox).SelectedIndex = kind
+            End Sub)
+        Return d
+    End Function
+
+    ' J1
+    <Fact>
+    Public Sub Step01_Start_ShowsEmptyMainWindowWithMenus()
+        Assert.Equal("Редактор файлов локализации", Ask(Function() Main.Text))
+        Assert.True(Ask(Function() Main.Visible))
+        Assert.Equal(2, Ask(Function() List().Columns.Count))
+        Assert.Empty(Rows())
+        Assert.Equal({"Файл", "Правка"}, Ask(Function() Main.Controls.OfType(Of MenuStrip)().Single().Items.Cast(Of ToolStripItem)().Select(Function(m) m.Text).ToArray()))
+    End Sub
+
+    ' J9
+    <Fact>
+    Public Sub Step02_Save_WithNothingOpen_OnlyWarns()
+        Menu("Файл", "Сохранить")
+        Assert.Equal("Исходный файл не доступен для редактирования.", Message("Ошибка открытие"))
+        Assert.Equal("Редактор файлов локализации", Ask(Function() Main.Text))
+    End Sub
+
+    ' J2
+    <Fact>
+    Public Sub Step03_OpenPo_ListsPairsWithoutHeader()
+        OpenFile(Sample("open.po"), "Portable Object File")
+        Assert.Equal("Редактор файлов локализации - [open.po]", Ask(Function() Main.Text))
+        Assert.Equal(Pairs, Rows())
+    End Sub
+
+    ' J4
+    <Fact>
+    Public Sub Step04_Edit_OkWritesTranslation_CancelLeavesIt()
+        OpenFile(Sample("edit.po"), "Portable Object File")
+        DoubleClickRow(1)
+        Dim d = Editor()
+        Assert.Equal("Save changes", Field(d, "TextBox1"))
+        Assert.Equal("Сохранить изменения", Field(d, "TextBox2"))
+        Run(Sub() d.Controls("TextBox2").Text = "Отменено")
+        Press(d, "Отмена")
+        WaitFor(Function() If(d.Visible, Nothing, d))
+        Assert.Equal(Pairs, Rows())
+
+        EditRow(1, "Записать")
+        Assert.Equal("Save changes = Записать", Rows()(1))
+    End Sub
+
+    ' J5
+    <Fact>
+    Public Sub Step05_Find_ByOriginalOrTranslation_OpensEditor()
+        OpenFile(Sample("find.po"), "Portable Object File")
+        Press(Find("Quit program", 0), "Найти")
+        Dim d = Editor()
+        Assert.Equal("Выйти из программы", Field(d, "TextBox2"))
+        Press(d, "Отмена")
+        WaitFor(Function() If(d.Visible, Nothing, d))
+
+        Dim s = Find("Сохранить изменения", 1)
+        Later(Sub() Raise(s.Controls("TextBox1"), "OnKeyUp", New KeyEventArgs(Keys.Enter)))
+        d = Editor()
+        Assert.Equal("Save changes", Field(d, "TextBox1"))
+        Press(d, "Отмена")
+        WaitFor(Function() If(d.Visible, Nothing, d))
+
+        s = Find("Quit program", 0)
+        Press(s, "Отмена")
+        WaitFor(Function() If(s.Visible, Nothing, s))
+        Assert.False(Ask(Function() Application.OpenForms.Cast(Of Form)().Any(Function(f) f.Visible AndAlso f.Text = "Редактирование")))
+    End Sub
+
+    ' J6
+    <Fact>
+    Public Sub Step06_SavePo_WritesHeaderAndEditedPairs()
+        Dim po = Sample("save.po")
+        OpenFile(po, "Portable Object File")
+        EditRow(0, "Открыть")
+        Menu("Файл", "Сохранить")
+        Assert.Equal("Файл лоализациий был успешно сохранён!", Message("Готово"))
+        Dim text = File.ReadAllText(po)
+        Assert.Contains("""Project-Id-Version: sample 1.0\n""", text)
+        Assert.Contains("""Content-Type: text/plain; charset=UTF-8\n""", text)
+        Assert.Contains("msgid ""Open file""" & vbCrLf & "msgstr ""Открыть""", text)
+
+        Dim saved = Path.Combine(Path.GetDirectoryName(po), "saved.po")
+        File.Copy(po, saved)
+        OpenFile(saved, "Portable Object File")
+        Assert.Equal({"Open file = Открыть", Pairs(1), Pairs(2)}, Rows())
+    End Sub
+
+    ' J10
+    <Fact>
+    Public Sub Step99_Exit_EndsProgram()
+        Menu("Файл", "Выход")
+        Assert.True(AppThread.Join(10000))
+    End Sub
+End Class
