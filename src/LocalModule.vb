@@ -65,10 +65,11 @@ Module LocalModule
                     End If
                 Next
                 For i = 0 To English.Length - 1
-                    ' rus_idx starts at -1 and counts segments of at most 2 characters. It is the
-                    ' offset from a translation to its original. Example: three short segments
-                    ' give rus_idx 2, so Russian(1) pairs with English(3).
-                    If English(i).Length() <= 2 Then
+                    ' rus_idx starts at -1 and counts the first segment (the 4-byte magic number
+                    ' when no newline byte falls in the binary tables) and the segments of at most
+                    ' 2 characters. It is the offset from a translation to its original. Example:
+                    ' three counted segments give rus_idx 2, so Russian(1) pairs with English(3).
+                    If i = 0 OrElse English(i).Length() <= 2 Then
                         rus_idx += 1
                     End If
                 Next
@@ -173,9 +174,9 @@ Module LocalModule
                 ' arguments give it relative to WorkingDirectory.
                 File.WriteAllText((temp & "\" & Path.GetFileNameWithoutExtension(patch_files) & ".po"), value_source)
                 Dim p As New Process
-                ' With the default shell execute, WorkingDirectory is where msgfmt.exe is looked
-                ' up, so it must be the folder from CrateFolderTemp.
-                p.StartInfo.FileName = "msgfmt.exe"
+                ' msgfmt.exe is started from the folder from CrateFolderTemp, which is also its
+                ' WorkingDirectory, where the .po lies.
+                p.StartInfo.FileName = temp & "\" & "msgfmt.exe"
                 p.StartInfo.WorkingDirectory = temp
                 p.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
                 ' Both paths are quoted so that names with spaces survive.

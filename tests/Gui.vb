@@ -45,7 +45,16 @@ Module Gui
         GetType(Control).GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, New Object() {e})
     End Sub
 
+    ''' <summary>
+    ''' Waits until no dialog is shown: Mono disables the main window while one runs and enables it
+    ''' once its loop is over, so the next click is not taken inside a closing dialog.
+    ''' </summary>
+    Public Sub Idle()
+        WaitFor(Function() If(Main.Enabled, Main, Nothing))
+    End Sub
+
     Public Sub Menu(top As String, item As String)
+        Idle()
         Dim strip = Main.Controls.OfType(Of MenuStrip)().Single()
         Dim parent = strip.Items.OfType(Of ToolStripMenuItem)().Single(Function(m) m.Text = top)
         Later(Sub() parent.DropDownItems.OfType(Of ToolStripMenuItem)().Single(Function(m) m.Text = item).PerformClick())
@@ -60,14 +69,14 @@ Module Gui
     End Sub
 
     ''' <summary>Fills Mono's open or save dialog: the file type, then the full name, then its button.</summary>
-    Public Sub ChooseFile(title As String, name As String, type As String)
+    Public Sub ChooseFile(title As String, button As String, name As String, type As String)
         Dim d = Dialog(title)
         Run(Sub()
                 Dim boxes = d.Controls.OfType(Of ComboBox)().Where(Function(c) c.GetType() Is GetType(ComboBox))
                 boxes.Single(Function(c) c.Items.Contains(type)).SelectedItem = type
                 boxes.Single(Function(c) Not c.Items.Contains(type)).Text = name
             End Sub)
-        Press(d, title)
+        Press(d, button)
     End Sub
 
     ''' <summary>Reads the text of the MsgBox with this title and confirms it.</summary>
@@ -92,7 +101,7 @@ Module Gui
     ''' </summary>
     Public Sub OpenFile(name As String, type As String)
         Menu("Файл", "Открыть")
-        ChooseFile("Open", name, type)
+        ChooseFile("Open", "Open", name, type)
         WaitFor(Function() If(Main.Text.EndsWith("[" & Path.GetFileName(name) & "]"), Main, Nothing))
     End Sub
 
@@ -102,5 +111,12 @@ Module Gui
         Directory.CreateDirectory(Path.GetDirectoryName(copy))
         File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "sample.po"), copy)
         Return copy
+    End Function
+    ''' <summary>Runs msgfmt or msgunfmt of Debian's gettext and returns what it prints.</summary>
+    Public Function Gettext(tool As String, arguments As String) As String
+        Dim p = Process.Start(New ProcessStartInfo(tool, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim output = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return output
     End Function
 End Module

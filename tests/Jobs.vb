@@ -19,6 +19,7 @@ Public Class Jobs
     End Function
 
     Private Shared Sub DoubleClickRow(index As Integer)
+        Idle()
         Later(Sub()
                   Dim row = List().Items(index)
                   row.Selected = True
@@ -129,6 +130,57 @@ Public Class Jobs
         File.Copy(po, saved)
         OpenFile(saved, "Portable Object File")
         Assert.Equal({"Open file = Открыть", Pairs(1), Pairs(2)}, Rows())
+    End Sub
+
+    ' J3
+    <Fact>
+    Public Sub Step07_OpenMo_PairsEachOriginalWithItsTranslation()
+        Dim po = Sample("open.po")
+        Dim mo = Path.ChangeExtension(po, ".mo")
+        Gettext("msgfmt", """" & po & """ -o """ & mo & """")
+        OpenFile(mo, "Machine Object File")
+        Assert.Equal({Pairs(0), Pairs(2), Pairs(1)}, Rows())
+    End Sub
+
+    ' J7
+    <Fact>
+    Public Sub Step08_SaveMo_CompilesEditedPairs()
+        Dim po = Sample("compile.po")
+        Dim mo = Path.ChangeExtension(po, ".mo")
+        Gettext("msgfmt", """" & po & """ -o """ & mo & """")
+        OpenFile(mo, "Machine Object File")
+        EditRow(2, "Записать")
+        Menu("Файл", "Сохранить")
+        ' The temp folder with msgfmt goes when the message is confirmed, so msgfmt must be done.
+        Dim done = Dialog("Готово")
+        WaitFor(Function() If(Gettext("msgunfmt", """" & mo & """").Contains("msgid ""Save changes""" & vbLf & "msgstr ""Записать"""), done, Nothing))
+        Assert.Equal("Файл лоализациий был успешно отредактирован!", Message("Готово"))
+
+        OpenFile(po, "Portable Object File")
+        EditRow(0, "Открыть")
+        Menu("Файл", "Сохранить как...")
+        Dim saveAs = Path.Combine(Path.GetDirectoryName(po), "saveas.mo")
+        ChooseFile("Save As", "Save", Path.Combine(Path.GetDirectoryName(po), "saveas"), "Machine Object File")
+        done = Dialog("Готово")
+        WaitFor(Function() If(Gettext("msgunfmt", """" & saveAs & """").Contains("msgid ""Open file""" & vbLf & "msgstr ""Открыть"""), done, Nothing))
+        Assert.Equal("Файл лоализациий был успешно отредактирован!", Message("Готово"))
+    End Sub
+
+    ' J8
+    <Fact>
+    Public Sub Step09_SaveMoAsPo_KeepsHeaderAndPairs()
+        Dim po = Sample("convert.po")
+        Dim mo = Path.ChangeExtension(po, ".mo")
+        Gettext("msgfmt", """" & po & """ -o """ & mo & """")
+        OpenFile(mo, "Machine Object File")
+        Menu("Файл", "Сохранить как...")
+        ChooseFile("Save As", "Save", Path.Combine(Path.GetDirectoryName(po), "converted"), "Portable Object File")
+        Dim converted = Path.Combine(Path.GetDirectoryName(po), "converted.po")
+        OpenFile(converted, "Portable Object File")
+        Assert.Equal({Pairs(0), Pairs(2), Pairs(1)}, Rows())
+        Dim text = File.ReadAllText(converted)
+        Assert.StartsWith("msgid """"" & vbCrLf & "msgstr """"" & vbCrLf & """Project-Id-Version: sample 1.0\n""", text)
+        Assert.Contains("""Content-Transfer-Encoding: 8bit\n""", text)
     End Sub
 
     ' J10
