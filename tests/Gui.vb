@@ -8,6 +8,7 @@ Imports System.Threading
 Module Gui
     Public Main As Form
     Public AppThread As Thread
+    Private ReadOnly Clicks As New List(Of IAsyncResult)
 
     Public Sub Start()
         If Main IsNot Nothing Then Return
@@ -37,20 +38,20 @@ Module Gui
 
     ''' <summary>Clicks without waiting, since the click may show a modal dialog.</summary>
     Public Sub Later(action As Action)
-        Main.BeginInvoke(action)
+        Clicks.Add(Main.BeginInvoke(action))
+    End Sub
+
+    ''' <summary>Waits until every click has run to its end, with the dialogs that it showed closed.</summary>
+    Public Sub Idle()
+        For Each click In Clicks
+            If Not click.AsyncWaitHandle.WaitOne(30000) Then Throw New TimeoutException()
+        Next
+        Clicks.Clear()
     End Sub
 
     ''' <summary>Raises a control's mouse or key event, as the control does on a user's input.</summary>
     Public Sub Raise(target As Control, handler As String, e As EventArgs)
         GetType(Control).GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, New Object() {e})
-    End Sub
-
-    ''' <summary>
-    ''' Waits until no dialog is shown: Mono disables the main window while one runs and enables it
-    ''' once its loop is over, so the next click is not taken inside a closing dialog.
-    ''' </summary>
-    Public Sub Idle()
-        WaitFor(Function() If(Main.Enabled, Main, Nothing))
     End Sub
 
     Public Sub Menu(top As String, item As String)
@@ -92,17 +93,14 @@ Module Gui
     End Function
 
     Public Function Rows() As String()
+        Idle()
         Return Ask(Function() List().Items.Cast(Of ListViewItem)().Select(Function(r) r.SubItems(0).Text & " = " & r.SubItems(1).Text).ToArray())
     End Function
 
-    ''' <summary>
-    ''' Opens a file through Файл → Открыть and waits for its name in the title, which is set in
-    ''' the same call that fills the list: each test opens a file of a name of its own.
-    ''' </summary>
     Public Sub OpenFile(name As String, type As String)
         Menu("Файл", "Открыть")
         ChooseFile("Open", "Open", name, type)
-        WaitFor(Function() If(Main.Text.EndsWith("[" & Path.GetFileName(name) & "]"), Main, Nothing))
+        Idle()
     End Sub
 
     ''' <summary>A copy of the test data under this name in a fresh folder.</summary>
@@ -112,6 +110,7 @@ Module Gui
         File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "sample.po"), copy)
         Return copy
     End Function
+
     ''' <summary>Runs msgfmt or msgunfmt of Debian's gettext and returns what it prints.</summary>
     Public Function Gettext(tool As String, arguments As String) As String
         Dim p = Process.Start(New ProcessStartInfo(tool, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})

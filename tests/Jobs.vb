@@ -34,7 +34,7 @@ Public Class Jobs
         Dim d = Editor()
         Run(Sub() d.Controls("TextBox2").Text = translation)
         Press(d, "OK")
-        WaitFor(Function() If(List().Items(index).SubItems(1).Text = translation, d, Nothing))
+        Idle()
     End Sub
 
     Private Shared Function Find(text As String, kind As Integer) As Form
@@ -83,7 +83,6 @@ Public Class Jobs
         Assert.Equal("Сохранить изменения", Field(d, "TextBox2"))
         Run(Sub() d.Controls("TextBox2").Text = "Отменено")
         Press(d, "Отмена")
-        WaitFor(Function() If(d.Visible, Nothing, d))
         Assert.Equal(Pairs, Rows())
 
         EditRow(1, "Записать")
@@ -98,19 +97,16 @@ Public Class Jobs
         Dim d = Editor()
         Assert.Equal("Выйти из программы", Field(d, "TextBox2"))
         Press(d, "Отмена")
-        WaitFor(Function() If(d.Visible, Nothing, d))
 
         Dim s = Find("Сохранить изменения", 1)
         Later(Sub() Raise(s.Controls("TextBox1"), "OnKeyUp", New KeyEventArgs(Keys.Enter)))
         d = Editor()
         Assert.Equal("Save changes", Field(d, "TextBox1"))
         Press(d, "Отмена")
-        WaitFor(Function() If(d.Visible, Nothing, d))
 
-        s = Find("Quit program", 0)
-        Press(s, "Отмена")
-        WaitFor(Function() If(s.Visible, Nothing, s))
-        Assert.False(Ask(Function() Application.OpenForms.Cast(Of Form)().Any(Function(f) f.Visible AndAlso f.Text = "Редактирование")))
+        ' After a search, Отмена still only closes the next one: its click ends with no editor shown.
+        Press(Find("Quit program", 0), "Отмена")
+        Idle()
     End Sub
 
     ' J6
@@ -126,56 +122,59 @@ Public Class Jobs
         Assert.Contains("""Content-Type: text/plain; charset=UTF-8\n""", text)
         Assert.Contains("msgid ""Open file""" & vbCrLf & "msgstr ""Открыть""", text)
 
-        Dim saved = Path.Combine(Path.GetDirectoryName(po), "saved.po")
-        File.Copy(po, saved)
-        OpenFile(saved, "Portable Object File")
+        OpenFile(po, "Portable Object File")
         Assert.Equal({"Open file = Открыть", Pairs(1), Pairs(2)}, Rows())
+    End Sub
+
+    ''' <summary>The test data under this name, and the .mo that msgfmt compiles from it beside it.</summary>
+    Private Shared Function CompiledSample(name As String) As String
+        Dim po = Sample(name & ".po")
+        Dim mo = Path.ChangeExtension(po, ".mo")
+        Gettext("msgfmt", """" & po & """ -o """ & mo & """")
+        Return mo
+    End Function
+
+    ''' <summary>
+    ''' Waits until msgunfmt reads the pair from the saved .mo, then confirms the message: the temp
+    ''' folder with msgfmt goes on the confirmation, so msgfmt must be done by then.
+    ''' </summary>
+    Private Shared Sub ConfirmCompiled(mo As String, original As String, translation As String)
+        Dim done = Dialog("Готово")
+        WaitFor(Function() If(Gettext("msgunfmt", """" & mo & """").Contains("msgid """ & original & """" & vbLf & "msgstr """ & translation & """"), done, Nothing))
+        Assert.Equal("Файл лоализациий был успешно отредактирован!", Message("Готово"))
     End Sub
 
     ' J3
     <Fact>
     Public Sub Step07_OpenMo_PairsEachOriginalWithItsTranslation()
-        Dim po = Sample("open.po")
-        Dim mo = Path.ChangeExtension(po, ".mo")
-        Gettext("msgfmt", """" & po & """ -o """ & mo & """")
-        OpenFile(mo, "Machine Object File")
+        OpenFile(CompiledSample("open"), "Machine Object File")
         Assert.Equal({Pairs(0), Pairs(2), Pairs(1)}, Rows())
     End Sub
 
     ' J7
     <Fact>
     Public Sub Step08_SaveMo_CompilesEditedPairs()
-        Dim po = Sample("compile.po")
-        Dim mo = Path.ChangeExtension(po, ".mo")
-        Gettext("msgfmt", """" & po & """ -o """ & mo & """")
+        Dim mo = CompiledSample("compile")
         OpenFile(mo, "Machine Object File")
         EditRow(2, "Записать")
         Menu("Файл", "Сохранить")
-        ' The temp folder with msgfmt goes when the message is confirmed, so msgfmt must be done.
-        Dim done = Dialog("Готово")
-        WaitFor(Function() If(Gettext("msgunfmt", """" & mo & """").Contains("msgid ""Save changes""" & vbLf & "msgstr ""Записать"""), done, Nothing))
-        Assert.Equal("Файл лоализациий был успешно отредактирован!", Message("Готово"))
+        ConfirmCompiled(mo, "Save changes", "Записать")
 
-        OpenFile(po, "Portable Object File")
+        OpenFile(Path.ChangeExtension(mo, ".po"), "Portable Object File")
         EditRow(0, "Открыть")
         Menu("Файл", "Сохранить как...")
-        Dim saveAs = Path.Combine(Path.GetDirectoryName(po), "saveas.mo")
-        ChooseFile("Save As", "Save", Path.Combine(Path.GetDirectoryName(po), "saveas"), "Machine Object File")
-        done = Dialog("Готово")
-        WaitFor(Function() If(Gettext("msgunfmt", """" & saveAs & """").Contains("msgid ""Open file""" & vbLf & "msgstr ""Открыть"""), done, Nothing))
-        Assert.Equal("Файл лоализациий был успешно отредактирован!", Message("Готово"))
+        ChooseFile("Save As", "Save", Path.Combine(Path.GetDirectoryName(mo), "saveas"), "Machine Object File")
+        ConfirmCompiled(Path.Combine(Path.GetDirectoryName(mo), "saveas.mo"), "Open file", "Открыть")
     End Sub
 
     ' J8
     <Fact>
     Public Sub Step09_SaveMoAsPo_KeepsHeaderAndPairs()
-        Dim po = Sample("convert.po")
-        Dim mo = Path.ChangeExtension(po, ".mo")
-        Gettext("msgfmt", """" & po & """ -o """ & mo & """")
+        Dim mo = CompiledSample("convert")
         OpenFile(mo, "Machine Object File")
         Menu("Файл", "Сохранить как...")
-        ChooseFile("Save As", "Save", Path.Combine(Path.GetDirectoryName(po), "converted"), "Portable Object File")
-        Dim converted = Path.Combine(Path.GetDirectoryName(po), "converted.po")
+        ChooseFile("Save As", "Save", Path.Combine(Path.GetDirectoryName(mo), "converted"), "Portable Object File")
+        Dim converted = Path.Combine(Path.GetDirectoryName(mo), "converted.po")
         OpenFile(converted, "Portable Object File")
         Assert.Equal({Pairs(0), Pairs(2), Pairs(1)}, Rows())
         Dim text = File.ReadAllText(converted)
