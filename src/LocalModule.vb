@@ -174,8 +174,8 @@ Module LocalModule
                 ' arguments give it relative to WorkingDirectory.
                 File.WriteAllText((temp & "\" & Path.GetFileNameWithoutExtension(patch_files) & ".po"), value_source)
                 Dim p As New Process
-                ' msgfmt.exe is started from the folder from CrateFolderTemp, which is also its
-                ' WorkingDirectory, where the .po lies.
+                ' msgfmt.exe is started by its path in the folder from CrateFolderTemp, which is
+                ' also its WorkingDirectory, where the .po lies.
                 p.StartInfo.FileName = temp & "\" & "msgfmt.exe"
                 p.StartInfo.WorkingDirectory = temp
                 p.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
