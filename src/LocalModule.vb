@@ -26,6 +26,9 @@ Module LocalModule
             localization.ListView1.Items.Clear()
             rusms.Items.Clear()
             engms.Items.Clear()
+            ' Only a .mo load sets these two. A .po keeps all its header lines in Info.
+            Nber = 0
+            English = Nothing
             ' Even a .mo file is read as UTF-8 lines. The NUL-separated strings are split apart
             ' below.
             ms = File.ReadAllLines(ofv.FileName, System.Text.Encoding.UTF8)
@@ -75,29 +78,32 @@ Module LocalModule
                 Next
                 If Nber <> ms.Length - 1 Then
                     ' The first and last translation segments are skipped, because i + 1 runs from
-                    ' 1 to Length - 2.
+                    ' 1 to Length - 2. Backslashes and quotes are escaped, as a .po's text is kept.
                     For i = 0 To Russian.Length - 3 Step 1
                         ' An empty translation pairs with the original one place earlier than the
                         ' usual offset.
                         If Russian(i + 1) <> Nothing Then
                             'Defalut
-                            Dim lvi As New ListViewItem(English(i + rus_idx + 1))
-                            lvi.SubItems.Add((Russian(i + 1)))
+                            Dim lvi As New ListViewItem(English(i + rus_idx + 1).Replace("\", "\\").Replace("""", "\"""))
+                            lvi.SubItems.Add((Russian(i + 1).Replace("\", "\\").Replace("""", "\""")))
                             localization.ListView1.Items.Add(lvi)
                         Else
                             'Добавление имён файлов отдельной строкой.
                             ' Они находятся в строке i+1 
-                            Dim lvi As New ListViewItem(English(i + rus_idx))
-                            lvi.SubItems.Add(Russian(i + 1))
+                            Dim lvi As New ListViewItem(English(i + rus_idx).Replace("\", "\\").Replace("""", "\"""))
+                            lvi.SubItems.Add(Russian(i + 1).Replace("\", "\\").Replace("""", "\"""))
                             localization.ListView1.Items.Add(lvi)
                         End If
                     Next
                 Else
                     'Чтение для не переведённого файла
-                    For i = rus_idx - 1 To 545 Step 1
+                    ' The originals start at rus_idx, then come as many translations in the same
+                    ' order, then the empty segment after the last NUL.
+                    Dim count As Integer = (English.Length - 1 - rus_idx) \ 2
+                    For i = rus_idx To rus_idx + count - 1 Step 1
                         'Добавляем по порядку в ListView
-                        Dim lvi As New ListViewItem((English(i)))
-                        lvi.SubItems.Add(English(i + 472))
+                        Dim lvi As New ListViewItem((English(i).Replace("\", "\\").Replace("""", "\""")))
+                        lvi.SubItems.Add(English(i + count).Replace("\", "\\").Replace("""", "\"""))
                         localization.ListView1.Items.Add(lvi)
                     Next
                 End If
@@ -111,18 +117,25 @@ Module LocalModule
                         If s(0) = "msgid" Then
                             If s(1) <> Nothing Then
                                 Dim value_eng As String = ms(i).Replace("msgid ", "")
-                                ' All double quotes are stripped. Saving wraps the text in quotes
-                                ' again.
-                                engms.Items.Add(value_eng.Replace("""", ""))
+                                ' The enclosing quotes are stripped, and escaped ones inside stay.
+                                ' Saving wraps the text in quotes again.
+                                engms.Items.Add(value_eng.Substring(1, value_eng.Length - 2))
                             End If
                         ElseIf s(0) = "msgstr" Then
                             If s(1) <> Nothing Then
                                 Dim value_rus As String = ms(i).Replace("msgstr ", "")
-                                rusms.Items.Add(value_rus.Replace("""", ""))
+                                rusms.Items.Add(value_rus.Substring(1, value_rus.Length - 2))
                             End If
+                        ElseIf ms(i).StartsWith("#") Then
+                            ' Comments are not kept: saving writes only the header and the pairs.
+                        ElseIf ms(i).StartsWith("""") AndAlso engms.Items.Count > rusms.Items.Count Then
+                            ' A string on a line of its own continues the msgid or msgstr above it.
+                            engms.Items(engms.Items.Count - 1) &= ms(i).Substring(1, ms(i).Length - 2)
+                        ElseIf ms(i).StartsWith("""") AndAlso rusms.Items.Count > 1 Then
+                            rusms.Items(rusms.Items.Count - 1) &= ms(i).Substring(1, ms(i).Length - 2)
                         Else
-                            ' Header strings and comments go to Info with the \n escapes and
-                            ' quotes removed. Saving adds \n back to each line.
+                            ' Header strings go to Info with the \n escapes and quotes removed.
+                            ' Saving adds \n back to each line.
                             Info.Items.Add(ms(i).Replace(("\n"), "").Replace("""", ""))
                         End If
                     End If
@@ -159,6 +172,7 @@ Module LocalModule
                     Try
                         value_source += """" & English(English.Length - 1) & "\n""" & vbCrLf
                     Catch ex As Exception
+                        ' After a .po load English is Nothing, and the whole header is in Info.
                     End Try
                     Dim i As Integer
                     For i = 0 To Info.Items.Count - 1 Step 1

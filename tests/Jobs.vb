@@ -4,7 +4,7 @@
 ''' </summary>
 <TestCaseOrderer("gettextedtr.Tests.ByName", "gettextedtr.Tests")>
 Public Class Jobs
-    Private Shared ReadOnly Pairs As String() = {"Open file = Открыть файл", "Save changes = Сохранить изменения", "Quit program = Выйти из программы"}
+    Private Shared ReadOnly Pairs As String() = {"Open file = Открыть файл", "Save changes = Сохранить изменения", "Quit program = Выйти из программы", "Say \""hi\"" twice = Скажи \""привет\"" дважды"}
 
     Public Sub New()
         Gui.Start()
@@ -121,14 +121,19 @@ Public Class Jobs
         Assert.Contains("""Project-Id-Version: sample 1.0\n""", text)
         Assert.Contains("""Content-Type: text/plain; charset=UTF-8\n""", text)
         Assert.Contains("msgid ""Open file""" & vbCrLf & "msgstr ""Открыть""", text)
+        Assert.DoesNotContain("main.c", text)
 
         OpenFile(po, "Portable Object File")
-        Assert.Equal({"Open file = Открыть", Pairs(1), Pairs(2)}, Rows())
+        Assert.Equal({"Open file = Открыть", Pairs(1), Pairs(2), Pairs(3)}, Rows())
     End Sub
 
-    ''' <summary>The test data under this name, and the .mo that msgfmt compiles from it beside it.</summary>
-    Private Shared Function CompiledSample(name As String) As String
+    ''' <summary>
+    ''' The test data under this name, less its first lines, and the .mo that msgfmt compiles from it
+    ''' beside it.
+    ''' </summary>
+    Private Shared Function CompiledSample(name As String, Optional skip As Integer = 0) As String
         Dim po = Sample(name & ".po")
+        File.WriteAllLines(po, File.ReadAllLines(po).Skip(skip))
         Dim mo = Path.ChangeExtension(po, ".mo")
         Gettext("msgfmt", """" & po & """ -o """ & mo & """")
         Return mo
@@ -148,7 +153,11 @@ Public Class Jobs
     <Fact>
     Public Sub Step07_OpenMo_PairsEachOriginalWithItsTranslation()
         OpenFile(CompiledSample("open"), "Machine Object File")
-        Assert.Equal({Pairs(0), Pairs(2), Pairs(1)}, Rows())
+        Assert.Equal({Pairs(0), Pairs(2), Pairs(1), Pairs(3)}, Rows())
+
+        ' With no header there is no marker line: the originals and translations share the last line.
+        OpenFile(CompiledSample("bare", 9), "Machine Object File")
+        Assert.Equal({Pairs(0), Pairs(2), Pairs(1), Pairs(3)}, Rows())
     End Sub
 
     ' J7
@@ -176,7 +185,7 @@ Public Class Jobs
         ChooseFile("Save As", "Save", Path.Combine(Path.GetDirectoryName(mo), "converted"), "Portable Object File")
         Dim converted = Path.Combine(Path.GetDirectoryName(mo), "converted.po")
         OpenFile(converted, "Portable Object File")
-        Assert.Equal({Pairs(0), Pairs(2), Pairs(1)}, Rows())
+        Assert.Equal({Pairs(0), Pairs(2), Pairs(1), Pairs(3)}, Rows())
         Dim text = File.ReadAllText(converted)
         Assert.StartsWith("msgid """"" & vbCrLf & "msgstr """"" & vbCrLf & """Project-Id-Version: sample 1.0\n""", text)
         Assert.Contains("""Content-Transfer-Encoding: 8bit\n""", text)
