@@ -78,20 +78,20 @@ Module LocalModule
                 Next
                 If Nber <> ms.Length - 1 Then
                     ' The first and last translation segments are skipped, because i + 1 runs from
-                    ' 1 to Length - 2. Backslashes and quotes are escaped, as a .po's text is kept.
+                    ' 1 to Length - 2.
                     For i = 0 To Russian.Length - 3 Step 1
                         ' An empty translation pairs with the original one place earlier than the
                         ' usual offset.
                         If Russian(i + 1) <> Nothing Then
                             'Defalut
-                            Dim lvi As New ListViewItem(English(i + rus_idx + 1).Replace("\", "\\").Replace("""", "\"""))
-                            lvi.SubItems.Add((Russian(i + 1).Replace("\", "\\").Replace("""", "\""")))
+                            Dim lvi As New ListViewItem(PoText(English(i + rus_idx + 1)))
+                            lvi.SubItems.Add((PoText(Russian(i + 1))))
                             localization.ListView1.Items.Add(lvi)
                         Else
                             'Добавление имён файлов отдельной строкой.
                             ' Они находятся в строке i+1 
-                            Dim lvi As New ListViewItem(English(i + rus_idx).Replace("\", "\\").Replace("""", "\"""))
-                            lvi.SubItems.Add(Russian(i + 1).Replace("\", "\\").Replace("""", "\"""))
+                            Dim lvi As New ListViewItem(PoText(English(i + rus_idx)))
+                            lvi.SubItems.Add(PoText(Russian(i + 1)))
                             localization.ListView1.Items.Add(lvi)
                         End If
                     Next
@@ -102,8 +102,8 @@ Module LocalModule
                     Dim count As Integer = (English.Length - 1 - rus_idx) \ 2
                     For i = rus_idx To rus_idx + count - 1 Step 1
                         'Добавляем по порядку в ListView
-                        Dim lvi As New ListViewItem((English(i).Replace("\", "\\").Replace("""", "\""")))
-                        lvi.SubItems.Add(English(i + count).Replace("\", "\\").Replace("""", "\"""))
+                        Dim lvi As New ListViewItem((PoText(English(i))))
+                        lvi.SubItems.Add(PoText(English(i + count)))
                         localization.ListView1.Items.Add(lvi)
                     Next
                 End If
@@ -261,5 +261,12 @@ Module LocalModule
         My.Computer.FileSystem.WriteAllBytes((tmp & "\" + "libintl3.dll"), My.Resources.libintl3, False)
         My.Computer.FileSystem.WriteAllBytes((tmp & "\" + "msgfmt.exe"), My.Resources.msgfmt, False)
         Return tmp
+    End Function
+    ''' <summary>
+    ''' Escapes the backslashes and quotes of a string read from a .mo: the form in which the text
+    ''' of a .po is kept, and which saving writes between quotes.
+    ''' </summary>
+    Private Function PoText(ByVal text As String) As String
+        Return text.Replace("\", "\\").Replace("""", "\""")
     End Function
 End Module
