@@ -14,14 +14,14 @@ Module LocalModule
     Public JapNmer As Integer = 0
     Public rusms As New ListBox
     Public engms As New ListBox
-    Public File_Patch As String
+    Public File_Path As String
     Public ms() As String 'Загрузека исходный файл 
     Public Sub openfiles()
         Dim ofv As New OpenFileDialog
         ofv.Filter = ("Machine Object File|*.mo|Portable Object File|*.po")
         If (ofv.ShowDialog = Windows.Forms.DialogResult.OK) Then
             localization.Text = "Редактор файлов локализации - [" & Path.GetFileName(ofv.FileName) & "]"
-            File_Patch = ofv.FileName
+            File_Path = ofv.FileName
             Info.Items.Clear()
             localization.ListView1.Items.Clear()
             rusms.Items.Clear()
@@ -157,13 +157,13 @@ Module LocalModule
     ''' msgfmt. A .mo source saved under another extension is written as text. A .po source is also
     ''' written as text.
     ''' </summary>
-    Public Sub savefiles(ByVal patch_files As String)
+    Public Sub savefiles(ByVal save_path As String)
         'Сохраняем файл
         Dim temp As String
-        If Path.GetExtension(patch_files) = ".mo" Then
+        If Path.GetExtension(save_path) = ".mo" Then
             ' Compiling requires the opened file to still exist on disk.
-            If File.Exists(File_Patch) = True Then
-                If File.Exists(patch_files) = True Then File.Delete(patch_files)
+            If File.Exists(File_Path) = True Then
+                If File.Exists(save_path) = True Then File.Delete(save_path)
                 temp = CrateFolderTemp()
                 Dim value_source As String = Nothing
                 ' A header block is written only when the loaded .mo had the marker line.
@@ -186,7 +186,7 @@ Module LocalModule
                 Next
                 ' The .po name must match the base name used in the msgfmt arguments, because the
                 ' arguments give it relative to WorkingDirectory.
-                File.WriteAllText((temp & "\" & Path.GetFileNameWithoutExtension(patch_files) & ".po"), value_source)
+                File.WriteAllText((temp & "\" & Path.GetFileNameWithoutExtension(save_path) & ".po"), value_source)
                 Dim p As New Process
                 ' msgfmt.exe is started by its path in the folder from CrateFolderTemp, which is
                 ' also its WorkingDirectory, where the .po lies.
@@ -194,7 +194,7 @@ Module LocalModule
                 p.StartInfo.WorkingDirectory = temp
                 p.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
                 ' Both paths are quoted so that names with spaces survive.
-                p.StartInfo.Arguments = """" & Path.GetFileNameWithoutExtension(patch_files) & ".po""" & " -o """ & patch_files & """"
+                p.StartInfo.Arguments = """" & Path.GetFileNameWithoutExtension(save_path) & ".po""" & " -o """ & save_path & """"
                 If (p.Start = True) Then
                     MsgBox(("Файл лоализациий был успешно отредактирован!"), MsgBoxStyle.Information, ("Готово"))
                     Directory.Delete(temp, True)
@@ -202,8 +202,8 @@ Module LocalModule
             Else
                 MsgBox("Исходный файл не доступен для редактирования.", MsgBoxStyle.Information, "Ошибка открытие")
             End If
-        ElseIf Path.GetExtension(File_Patch) = ".mo" Then
-            If (File_Patch) <> Nothing Then
+        ElseIf Path.GetExtension(File_Path) = ".mo" Then
+            If (File_Path) <> Nothing Then
                 Dim value_file As String = Nothing
                 If Nber <> ms.Length - 1 Then
                     value_file = ("msgid """"") & vbCrLf & ("msgstr """"") & vbCrLf
@@ -219,12 +219,12 @@ Module LocalModule
                     value_file += ("msgid """ & localization.ListView1.Items.Item(ii).SubItems(0).Text & """" & vbCrLf & _
                     "msgstr """ & localization.ListView1.Items.Item(ii).SubItems(1).Text & """" & vbCrLf & vbCrLf)
                 Next
-                File.WriteAllText((patch_files), value_file)
+                File.WriteAllText((save_path), value_file)
             Else
                 MsgBox("Исходный файл не доступен для сохранён.", MsgBoxStyle.Information, "Ошибка открытие")
             End If
         Else
-            If (File_Patch) <> Nothing Then
+            If (File_Path) <> Nothing Then
                 Dim value_file As String = Nothing
                 ' The header block is skipped only when Info holds exactly one line.
                 If Info.Items.Count - 1 <> 0 Then
@@ -240,7 +240,7 @@ Module LocalModule
                     value_file += ("msgid """ & localization.ListView1.Items.Item(ii).SubItems(0).Text & """" & vbCrLf & _
                     "msgstr """ & localization.ListView1.Items.Item(ii).SubItems(1).Text & """" & vbCrLf & vbCrLf)
                 Next
-                File.WriteAllText((patch_files), value_file)
+                File.WriteAllText((save_path), value_file)
                 MsgBox("Файл лоализациий был успешно сохранён!", MsgBoxStyle.Information, "Готово")
             Else
                 MsgBox("Исходный файл не доступен для редактирования.", MsgBoxStyle.Information, "Ошибка открытие")

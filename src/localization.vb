@@ -63,13 +63,13 @@ Public Class localization
         a.Filter = "Machine Object File|*.mo|Portable Object File|*.po"
         ' The name is given without an extension, so the file type comes from the chosen filter,
         ' .mo or .po.
-        a.FileName = System.IO.Path.GetFileNameWithoutExtension(File_Patch)
+        a.FileName = System.IO.Path.GetFileNameWithoutExtension(File_Path)
         If a.ShowDialog = Windows.Forms.DialogResult.OK Then savefiles(a.FileName)
     End Sub
 
     Private Sub СохранитьToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles СохранитьToolStripMenuItem1.Click
-        ' Writes to File_Patch without showing a dialog.
-        savefiles(File_Patch)
+        ' Writes to File_Path without showing a dialog.
+        savefiles(File_Path)
     End Sub
 
     Private Sub ОткрытьToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ОткрытьToolStripMenuItem1.Click
