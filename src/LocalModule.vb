@@ -164,7 +164,7 @@ Module LocalModule
             ' Compiling requires the opened file to still exist on disk.
             If File.Exists(File_Path) = True Then
                 If File.Exists(save_path) = True Then File.Delete(save_path)
-                temp = CrateFolderTemp()
+                temp = CreateTempFolder()
                 Dim value_source As String = Nothing
                 ' A header block is written only when the loaded .mo had the marker line.
                 If (Nber <> ms.Length - 1) Then
@@ -188,7 +188,7 @@ Module LocalModule
                 ' arguments give it relative to WorkingDirectory.
                 File.WriteAllText((temp & "\" & Path.GetFileNameWithoutExtension(save_path) & ".po"), value_source)
                 Dim p As New Process
-                ' msgfmt.exe is started by its path in the folder from CrateFolderTemp, which is
+                ' msgfmt.exe is started by its path in the folder from CreateTempFolder, which is
                 ' also its WorkingDirectory, where the .po lies.
                 p.StartInfo.FileName = temp & "\" & "msgfmt.exe"
                 p.StartInfo.WorkingDirectory = temp
@@ -251,7 +251,7 @@ Module LocalModule
     ''' Makes a fresh random folder under the temp path and unpacks msgfmt.exe with its DLLs beside
     ''' it. The path is returned without a trailing separator, so callers append "\".
     ''' </summary>
-    Public Function CrateFolderTemp() As String
+    Public Function CreateTempFolder() As String
         Dim tmp As String = IO.Path.GetTempPath & _
     System.IO.Path.GetRandomFileName()
         Directory.CreateDirectory(tmp)
