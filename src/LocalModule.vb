@@ -3,14 +3,14 @@ Imports System.Text
 Imports System.Reflection
 
 ''' <summary>
-''' Shared state between openfiles and savefiles. ms, Nber, English and Info must all come from the
-''' same load, because saving rebuilds the header from them.
+''' Shared state between openfiles and savefiles. ms, EnglishLine, English and Info must all come
+''' from the same load, because saving rebuilds the header from them.
 ''' </summary>
 Module LocalModule
     Public Info As New ListBox
     Public English() As String = Nothing
     Public Russian() As String = Nothing
-    Public Nber As Integer = 0
+    Public EnglishLine As Integer = 0
     Public JapNmer As Integer = 0
     Public rusms As New ListBox
     Public engms As New ListBox
@@ -27,7 +27,7 @@ Module LocalModule
             rusms.Items.Clear()
             engms.Items.Clear()
             ' Only a .mo load sets these two. A .po keeps all its header lines in Info.
-            Nber = 0
+            EnglishLine = 0
             English = Nothing
             ' Even a .mo file is read as UTF-8 lines. The NUL-separated strings are split apart
             ' below.
@@ -44,21 +44,22 @@ Module LocalModule
                         'Report-Msgid-Bugs-To:/ 
                         'Получаем номер строки на 1 выше
                         'i = Report-Msgid-Bugs-To:, -1, чтобы была на строку выше.
-                        Nber = i - 1
-                        'Nber сохраняем номер	строки в глоальной переменной
+                        EnglishLine = i - 1
+                        'EnglishLine сохраняем номер	строки в глоальной переменной
                         ' для ручного удаления заголовков левых.
                         Exit For
                     Else
-                        ' Nber stays at the last line until the marker is found. Later, Nber =
-                        ' ms.Length - 1 means no marker, so the file is read as untranslated.
-                        Nber = ms.Length - 1
+                        ' EnglishLine stays at the last line until the marker is found. Later,
+                        ' EnglishLine = ms.Length - 1 means no marker, so the file is read as
+                        ' untranslated.
+                        EnglishLine = ms.Length - 1
                     End If
                 Next
-                English = ms(Nber).Split(vbNullChar)
-                If Nber <> ms.Length - 1 Then
+                English = ms(EnglishLine).Split(vbNullChar)
+                If EnglishLine <> ms.Length - 1 Then
                     Russian = ms(ms.Length - 1).Split(vbNullChar)
                     ' This includes the marker line itself. The last line is excluded.
-                    For i = Nber + 1 To ms.Length - 2 Step 1
+                    For i = EnglishLine + 1 To ms.Length - 2 Step 1
                         Info.Items.Add(ms(i))
                     Next
                 End If
@@ -76,7 +77,7 @@ Module LocalModule
                         rus_idx += 1
                     End If
                 Next
-                If Nber <> ms.Length - 1 Then
+                If EnglishLine <> ms.Length - 1 Then
                     ' The first and last translation segments are skipped, because i + 1 runs from
                     ' 1 to Length - 2.
                     For i = 0 To Russian.Length - 3 Step 1
@@ -167,7 +168,7 @@ Module LocalModule
                 temp = CreateTempFolder()
                 Dim value_source As String = Nothing
                 ' A header block is written only when the loaded .mo had the marker line.
-                If (Nber <> ms.Length - 1) Then
+                If (EnglishLine <> ms.Length - 1) Then
                     value_source = ("msgid """"") & vbCrLf & ("msgstr """"") & vbCrLf
                     Try
                         value_source += """" & English(English.Length - 1) & "\n""" & vbCrLf
@@ -205,7 +206,7 @@ Module LocalModule
         ElseIf Path.GetExtension(File_Path) = ".mo" Then
             If (File_Path) <> Nothing Then
                 Dim value_file As String = Nothing
-                If Nber <> ms.Length - 1 Then
+                If EnglishLine <> ms.Length - 1 Then
                     value_file = ("msgid """"") & vbCrLf & ("msgstr """"") & vbCrLf
                     value_file += """" & English(English.Length - 1) & "\n""" & vbCrLf
                     Dim i As Integer
