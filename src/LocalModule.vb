@@ -11,7 +11,6 @@ Module LocalModule
     Public English() As String = Nothing
     Public Russian() As String = Nothing
     Public EnglishLine As Integer = 0
-    Public JapNmer As Integer = 0
     Public rusms As New ListBox
     Public engms As New ListBox
     Public File_Path As String
@@ -63,11 +62,6 @@ Module LocalModule
                         Info.Items.Add(ms(i))
                     Next
                 End If
-                For p = 0 To English.Length - 1 Step 1
-                    If English(p).Contains("/") = False Then
-                        JapNmer = p - 1
-                    End If
-                Next
                 For i = 0 To English.Length - 1
                     ' rus_idx starts at -1 and counts the first segment (the 4-byte magic number
                     ' when no newline byte falls in the binary tables) and the segments of at most
