@@ -1,6 +1,5 @@
 Imports System.IO
 Imports System.Text
-Imports System.Reflection
 
 ''' <summary>
 ''' Shared state between openfiles and savefiles. ms, EnglishLine, English and Info must all come
@@ -17,7 +16,7 @@ Module LocalModule
     Public ms() As String 'Загрузека исходный файл 
     Public Sub openfiles()
         Dim ofv As New OpenFileDialog
-        ofv.Filter = ("Machine Object File|*.mo|Portable Object File|*.po")
+        ofv.Filter = "Machine Object File|*.mo|Portable Object File|*.po"
         If (ofv.ShowDialog = Windows.Forms.DialogResult.OK) Then
             localization.Text = "Редактор файлов локализации - [" & Path.GetFileName(ofv.FileName) & "]"
             File_Path = ofv.FileName
@@ -80,7 +79,7 @@ Module LocalModule
                         If Russian(i + 1) <> Nothing Then
                             'Defalut
                             Dim lvi As New ListViewItem(PoText(English(i + rus_idx + 1)))
-                            lvi.SubItems.Add((PoText(Russian(i + 1))))
+                            lvi.SubItems.Add(PoText(Russian(i + 1)))
                             localization.ListView1.Items.Add(lvi)
                         Else
                             'Добавление имён файлов отдельной строкой.
@@ -97,7 +96,7 @@ Module LocalModule
                     Dim count As Integer = (English.Length - 1 - rus_idx) \ 2
                     For i = rus_idx To rus_idx + count - 1 Step 1
                         'Добавляем по порядку в ListView
-                        Dim lvi As New ListViewItem((PoText(English(i))))
+                        Dim lvi As New ListViewItem(PoText(English(i)))
                         lvi.SubItems.Add(PoText(English(i + count)))
                         localization.ListView1.Items.Add(lvi)
                     Next
@@ -131,7 +130,7 @@ Module LocalModule
                         Else
                             ' Header strings go to Info with the \n escapes and quotes removed.
                             ' Saving adds \n back to each line.
-                            Info.Items.Add(ms(i).Replace(("\n"), "").Replace("""", ""))
+                            Info.Items.Add(ms(i).Replace("\n", "").Replace("""", ""))
                         End If
                     End If
                 Next
@@ -163,7 +162,7 @@ Module LocalModule
                 Dim value_source As String = Nothing
                 ' A header block is written only when the loaded .mo had the marker line.
                 If (EnglishLine <> ms.Length - 1) Then
-                    value_source = ("msgid """"") & vbCrLf & ("msgstr """"") & vbCrLf
+                    value_source = "msgid """"" & vbCrLf & "msgstr """"" & vbCrLf
                     Try
                         value_source += """" & English(English.Length - 1) & "\n""" & vbCrLf
                     Catch ex As Exception
@@ -181,27 +180,27 @@ Module LocalModule
                 Next
                 ' The .po name must match the base name used in the msgfmt arguments, because the
                 ' arguments give it relative to WorkingDirectory.
-                File.WriteAllText((temp & "\" & Path.GetFileNameWithoutExtension(save_path) & ".po"), value_source)
+                File.WriteAllText(temp & "\" & Path.GetFileNameWithoutExtension(save_path) & ".po", value_source)
                 Dim p As New Process
                 ' msgfmt.exe is started by its path in the folder from CreateTempFolder, which is
                 ' also its WorkingDirectory, where the .po lies.
-                p.StartInfo.FileName = temp & "\" & "msgfmt.exe"
+                p.StartInfo.FileName = temp & "\msgfmt.exe"
                 p.StartInfo.WorkingDirectory = temp
                 p.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
                 ' Both paths are quoted so that names with spaces survive.
                 p.StartInfo.Arguments = """" & Path.GetFileNameWithoutExtension(save_path) & ".po""" & " -o """ & save_path & """"
                 If (p.Start = True) Then
-                    MsgBox(("Файл лоализациий был успешно отредактирован!"), MsgBoxStyle.Information, ("Готово"))
+                    MsgBox("Файл лоализациий был успешно отредактирован!", MsgBoxStyle.Information, "Готово")
                     Directory.Delete(temp, True)
                 End If
             Else
                 MsgBox("Исходный файл не доступен для редактирования.", MsgBoxStyle.Information, "Ошибка открытие")
             End If
         ElseIf Path.GetExtension(File_Path) = ".mo" Then
-            If (File_Path) <> Nothing Then
+            If File_Path <> Nothing Then
                 Dim value_file As String = Nothing
                 If EnglishLine <> ms.Length - 1 Then
-                    value_file = ("msgid """"") & vbCrLf & ("msgstr """"") & vbCrLf
+                    value_file = "msgid """"" & vbCrLf & "msgstr """"" & vbCrLf
                     value_file += """" & English(English.Length - 1) & "\n""" & vbCrLf
                     Dim i As Integer
                     For i = 0 To Info.Items.Count - 1 Step 1
@@ -214,16 +213,16 @@ Module LocalModule
                     value_file += ("msgid """ & localization.ListView1.Items.Item(ii).SubItems(0).Text & """" & vbCrLf & _
                     "msgstr """ & localization.ListView1.Items.Item(ii).SubItems(1).Text & """" & vbCrLf & vbCrLf)
                 Next
-                File.WriteAllText((save_path), value_file)
+                File.WriteAllText(save_path, value_file)
             Else
                 MsgBox("Исходный файл не доступен для сохранён.", MsgBoxStyle.Information, "Ошибка открытие")
             End If
         Else
-            If (File_Path) <> Nothing Then
+            If File_Path <> Nothing Then
                 Dim value_file As String = Nothing
                 ' The header block is skipped only when Info holds exactly one line.
                 If Info.Items.Count - 1 <> 0 Then
-                    value_file = ("msgid """"") & vbCrLf & ("msgstr """"") & vbCrLf
+                    value_file = "msgid """"" & vbCrLf & "msgstr """"" & vbCrLf
                     Dim i As Integer
                     For i = 0 To Info.Items.Count - 1 Step 1
                         value_file &= ControlChars.Quote & Info.Items.Item(i) & "\n" & ControlChars.Quote & vbCrLf
@@ -235,7 +234,7 @@ Module LocalModule
                     value_file += ("msgid """ & localization.ListView1.Items.Item(ii).SubItems(0).Text & """" & vbCrLf & _
                     "msgstr """ & localization.ListView1.Items.Item(ii).SubItems(1).Text & """" & vbCrLf & vbCrLf)
                 Next
-                File.WriteAllText((save_path), value_file)
+                File.WriteAllText(save_path, value_file)
                 MsgBox("Файл лоализациий был успешно сохранён!", MsgBoxStyle.Information, "Готово")
             Else
                 MsgBox("Исходный файл не доступен для редактирования.", MsgBoxStyle.Information, "Ошибка открытие")
@@ -250,11 +249,11 @@ Module LocalModule
         Dim tmp As String = IO.Path.GetTempPath & _
     System.IO.Path.GetRandomFileName()
         Directory.CreateDirectory(tmp)
-        My.Computer.FileSystem.WriteAllBytes((tmp & "\" + "libgettextlib.dll"), My.Resources.libgettextlib, False)
-        My.Computer.FileSystem.WriteAllBytes((tmp & "\" + "libgettextsrc.dll"), My.Resources.libgettextsrc, False)
-        My.Computer.FileSystem.WriteAllBytes((tmp & "\" + "libiconv2.dll"), My.Resources.libiconv2, False)
-        My.Computer.FileSystem.WriteAllBytes((tmp & "\" + "libintl3.dll"), My.Resources.libintl3, False)
-        My.Computer.FileSystem.WriteAllBytes((tmp & "\" + "msgfmt.exe"), My.Resources.msgfmt, False)
+        My.Computer.FileSystem.WriteAllBytes(tmp & "\libgettextlib.dll", My.Resources.libgettextlib, False)
+        My.Computer.FileSystem.WriteAllBytes(tmp & "\libgettextsrc.dll", My.Resources.libgettextsrc, False)
+        My.Computer.FileSystem.WriteAllBytes(tmp & "\libiconv2.dll", My.Resources.libiconv2, False)
+        My.Computer.FileSystem.WriteAllBytes(tmp & "\libintl3.dll", My.Resources.libintl3, False)
+        My.Computer.FileSystem.WriteAllBytes(tmp & "\msgfmt.exe", My.Resources.msgfmt, False)
         Return tmp
     End Function
     ''' <summary>
