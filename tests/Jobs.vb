@@ -47,7 +47,6 @@ Public Class Jobs
         Return d
     End Function
 
-    ' J1
     <Fact>
     Public Sub Step01_Start_ShowsEmptyMainWindowWithMenus()
         Assert.Equal("Редактор файлов локализации", Ask(Function() Main.Text))
@@ -57,7 +56,6 @@ Public Class Jobs
         Assert.Equal({"Файл", "Правка"}, Ask(Function() Main.Controls.OfType(Of MenuStrip)().Single().Items.Cast(Of ToolStripItem)().Select(Function(m) m.Text).ToArray()))
     End Sub
 
-    ' J9
     <Fact>
     Public Sub Step02_Save_WithNothingOpen_OnlyWarns()
         Menu("Файл", "Сохранить")
@@ -65,7 +63,6 @@ Public Class Jobs
         Assert.Equal("Редактор файлов локализации", Ask(Function() Main.Text))
     End Sub
 
-    ' J2
     <Fact>
     Public Sub Step03_OpenPo_ListsPairsWithoutHeader()
         OpenFile(Sample("open.po"), "Portable Object File")
@@ -73,7 +70,6 @@ Public Class Jobs
         Assert.Equal(Pairs, Rows())
     End Sub
 
-    ' J4
     <Fact>
     Public Sub Step04_Edit_OkWritesTranslation_CancelLeavesIt()
         OpenFile(Sample("edit.po"), "Portable Object File")
@@ -89,7 +85,6 @@ Public Class Jobs
         Assert.Equal("Save changes = Записать", Rows()(1))
     End Sub
 
-    ' J5
     <Fact>
     Public Sub Step05_Find_ByOriginalOrTranslation_OpensEditor()
         OpenFile(Sample("find.po"), "Portable Object File")
@@ -109,7 +104,6 @@ Public Class Jobs
         Idle()
     End Sub
 
-    ' J6
     <Fact>
     Public Sub Step06_SavePo_WritesHeaderAndEditedPairs()
         Dim po = Sample("save.po")
@@ -149,7 +143,6 @@ Public Class Jobs
         Assert.Equal("Файл лоализациий был успешно отредактирован!", Message("Готово"))
     End Sub
 
-    ' J3
     <Fact>
     Public Sub Step07_OpenMo_PairsEachOriginalWithItsTranslation()
         OpenFile(CompiledSample("open"), "Machine Object File")
@@ -160,7 +153,6 @@ Public Class Jobs
         Assert.Equal({Pairs(0), Pairs(2), Pairs(1), Pairs(3)}, Rows())
     End Sub
 
-    ' J7
     <Fact>
     Public Sub Step08_SaveMo_CompilesEditedPairs()
         Dim mo = CompiledSample("compile")
@@ -176,7 +168,6 @@ Public Class Jobs
         ConfirmCompiled(Path.Combine(Path.GetDirectoryName(mo), "saveas.mo"), "Open file", "Открыть")
     End Sub
 
-    ' J8
     <Fact>
     Public Sub Step09_SaveMoAsPo_KeepsHeaderAndPairs()
         Dim mo = CompiledSample("convert")
@@ -191,7 +182,6 @@ Public Class Jobs
         Assert.Contains("""Content-Transfer-Encoding: 8bit\n""", text)
     End Sub
 
-    ' J10
     <Fact>
     Public Sub Step99_Exit_EndsProgram()
         Menu("Файл", "Выход")
