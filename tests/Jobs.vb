@@ -5,6 +5,8 @@
 <TestCaseOrderer("gettextedtr.Tests.ByName", "gettextedtr.Tests")>
 Public Class Jobs
     Private Shared ReadOnly Pairs As String() = {"Open file = Открыть файл", "Save changes = Сохранить изменения", "Quit program = Выйти из программы", "Say \""hi\"" twice = Скажи \""привет\"" дважды"}
+    ' msgfmt sorts a .mo's messages by their original, so a .mo lists them in this order.
+    Private Shared ReadOnly SortedPairs As String() = {Pairs(0), Pairs(2), Pairs(1), Pairs(3)}
 
     Public Sub New()
         Gui.Start()
@@ -146,11 +148,11 @@ Public Class Jobs
     <Fact>
     Public Sub Step07_OpenMo_PairsEachOriginalWithItsTranslation()
         OpenFile(CompiledSample("open"), "Machine Object File")
-        Assert.Equal({Pairs(0), Pairs(2), Pairs(1), Pairs(3)}, Rows())
+        Assert.Equal(SortedPairs, Rows())
 
         ' With no header there is no marker line: the originals and translations share the last line.
         OpenFile(CompiledSample("bare", 9), "Machine Object File")
-        Assert.Equal({Pairs(0), Pairs(2), Pairs(1), Pairs(3)}, Rows())
+        Assert.Equal(SortedPairs, Rows())
     End Sub
 
     <Fact>
@@ -176,7 +178,7 @@ Public Class Jobs
         ChooseFile("Save As", "Save", Path.Combine(Path.GetDirectoryName(mo), "converted"), "Portable Object File")
         Dim converted = Path.Combine(Path.GetDirectoryName(mo), "converted.po")
         OpenFile(converted, "Portable Object File")
-        Assert.Equal({Pairs(0), Pairs(2), Pairs(1), Pairs(3)}, Rows())
+        Assert.Equal(SortedPairs, Rows())
         Dim text = File.ReadAllText(converted)
         Assert.StartsWith("msgid """"" & vbCrLf & "msgstr """"" & vbCrLf & """Project-Id-Version: sample 1.0\n""", text)
         Assert.Contains("""Content-Transfer-Encoding: 8bit\n""", text)
